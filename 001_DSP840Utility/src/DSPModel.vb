@@ -1,3 +1,4 @@
+Namespace DSPModelNameSpace
 ''' <summary>
 ''' Drives the service form: it maps display names to command bytes, fills and lays out the
 ''' controls, and sends the commands through m_SP. Each command method is Overridable, so a derived
@@ -775,8 +776,8 @@ Public Class DSPModel
         If bReply(0) = SOH And bReply(UBound(bReply)) = ETB And iReply = 0 Then
             ichar = Array.ConvertAll(bReply, AddressOf ByteToString)
             sReply = StringAryToString(ichar)
-            ' This drops the leading SOH character from the text shown.
-            txtmsg.Text = sReply.Substring(1, sReply.Length - 1)
+            ' This drops the leading SOH and the closing ETB from the text shown.
+            txtmsg.Text = sReply.Substring(1, sReply.Length - 2)
             SetTxtStatus(sHandleName, "SUCCESS")
         Else
             SetTxtStatus(sHandleName, "FAILURE")
@@ -983,7 +984,7 @@ Public Class DSPModel
         Dim bSetExpand() As Byte = {&H1B, &H74, 0}
 
         bSetExpand(2) = Convert.ToByte(Expand)
-        m_MainForm.txtStatus.Text = "Set Blink Speed (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSetExpand))
+        m_MainForm.txtStatus.Text = "Set Code Page (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSetExpand))
 
     End Sub
 
@@ -1059,7 +1060,7 @@ Public Class DSPModel
     End Sub
     Public Overridable Sub CurosrMoveMostLeft_B()
         Dim bCurosrMoveMostLeft() As Byte = {&HD}
-        m_MainForm.txtStatus.Text = "Cursor Move Home (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCurosrMoveMostLeft))
+        m_MainForm.txtStatus.Text = "Cursor Most Left (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCurosrMoveMostLeft))
     End Sub
 
     Public Overridable Sub ClearScreen_B()
@@ -1079,7 +1080,7 @@ Public Class DSPModel
         Dim sSend As String
         Dim ba(0) As Byte
         Dim iComBase As Integer
-        Dim bSep As Byte
+        Dim bSep As Integer
 
 
         sSend = m_MainForm.txtInputAscii.Text
@@ -2082,3 +2083,4 @@ Public Class DSPModel
     End Sub
 
 End Class
+End Namespace

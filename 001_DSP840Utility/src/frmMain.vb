@@ -1,4 +1,4 @@
-Imports DSPModelNameSpace
+Imports DSP840_Utility.DSPModelNameSpace
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -31,6 +31,203 @@ Partial Public Class frmMain
     Public Sub New()
         InitializeComponent()
     End Sub
+
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Display = New DSPModel(Me, Me.Text)
+        Display.ini()
+        ' ini restored the saved port settings into the Setting tab; the port takes them here.
+        Display.ChangeCOMPort(cobComportSetting.Text)
+        Display.ChangeBaudRate(cobBaudRateSetting.Text)
+        Display.ChangeSetting(cobTransportSetting.Text)
+        bRunFun = True
+    End Sub
+
+    Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        Display.RegistUserInfo()
+    End Sub
+
+#Region "Setting"
+
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        Display.COMPortRefresh()
+    End Sub
+
+    Private Sub btnFullLightTube_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFullLightTube.Click
+        Display.FullLightTube_A()
+    End Sub
+
+    Private Sub btnFirmwareUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirmwareUpdate.Click
+        Display.UpdateFirmware()
+    End Sub
+
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        Me.Close()
+    End Sub
+
+#End Region
+
+#Region "Main(BRANOVIK), group A"
+
+    Private Sub btnSetFirmwareVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetFirmwareVersion.Click
+        Display.QueryFirmwareVersion_A(txtFirmwareVersion)
+    End Sub
+
+    Private Sub btnSetBaudRateTransport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetBaudRateTransport.Click
+        Display.SetBaudRateANDParity_A(cobSelBaudRAte.Text, cobSelTransport.Text)
+    End Sub
+
+    Private Sub btnSetNationCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetNationCode.Click
+        Display.SetInterNationalCodeTable_A(cobSelNationCode.Text)
+    End Sub
+
+    Private Sub btnSetMsgToLayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetMsgToLayer.Click
+        Display.SaveMsgToLayer_A(nudSaveViewMsgToLayer.Value)
+    End Sub
+
+    Private Sub btnSetCursorPostion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorPostion.Click
+        Display.SetCursorPosition_A(nudCursorPostion.Value)
+    End Sub
+
+    Private Sub btnDisplayRangeFormTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplayRangeFormTo.Click
+        Display.ClearSpecificDisplayArea_A(nudDisplayRangeForm.Value, nudDisplayRangeTo.Value)
+    End Sub
+
+    Private Sub btnSetDisplayLayerAndMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDisplayLayerAndMode.Click
+        Display.DEMOSaveMsg_A(cobDisplayLayerMsg.Text, cobDisplayMode.Text)
+    End Sub
+
+    Private Sub btnSetRebootShowMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetRebootShowMsg.Click
+        Display.SetShowMsgModeReboot_A(cobRebootShowMsg.Text)
+    End Sub
+
+    Private Sub btnSetPerpheralDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPerpheralDevice.Click
+        Display.SetPrinter_A(cobPerpheralDevice.Text)
+    End Sub
+
+    Private Sub btnGetMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetMsg.Click
+        Display.GetMsg_A(txtBRANOVIKMsg)
+    End Sub
+
+    Private Sub btnSendMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendMsg.Click
+        Display.SendMsg_A(txtBRANOVIKMsg)
+    End Sub
+
+    Private Sub btnSwitchtoGroupB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitchtoGroupB.Click
+        Display.SwitchGroupB_A()
+    End Sub
+
+#End Region
+
+#Region "Adv.(EPSON), group B"
+
+    Private Sub btnSetDisplayMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDisplayMode.Click
+        Display.SetDisplayMode_B(cobSelDisplayMode.Text)
+    End Sub
+
+    Private Sub btnSetNationCharSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetNationCharSet.Click
+        Display.SetInternationalCharacterSet_B(cobSelNationCharSet.Text)
+    End Sub
+
+    Private Sub btnSetExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetExpand.Click
+        Display.SetExpand_B(nudExpand.Value)
+    End Sub
+
+    Private Sub btnSetBlink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetBlink.Click
+        Display.SetBlinkSpeed_B(nudBlink.Value)
+    End Sub
+
+    Private Sub btnIni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIni.Click
+        Display.InitDisplay_B()
+    End Sub
+
+    Private Sub btnClearScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearScreen.Click
+        Display.ClearScreen_B()
+    End Sub
+
+    Private Sub btnClearCursorLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearCursorLine.Click
+        Display.ClearCursorLine_B()
+    End Sub
+
+    Private Sub btnSelfTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelfTest.Click
+        Display.SelfTest_B()
+    End Sub
+
+    Private Sub btnReverseColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReverseColor.Click
+        Display.ReverseCharacter_B(btnReverseColor)
+    End Sub
+
+    Private Sub btnDisplayCursor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplayCursor.Click
+        Display.SetCursorMode_B(btnDisplayCursor)
+    End Sub
+
+    Private Sub btnSetCursorHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorHome.Click
+        Display.CurosrMoveHome_B()
+    End Sub
+
+    Private Sub btnSetCursorScreenLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorScreenLeft.Click
+        Display.CurosrMoveMostLeft_B()
+    End Sub
+
+    Private Sub btnSetCursorScreenButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorScreenButton.Click
+        Display.CursorMoveBottomRightEnd_B()
+    End Sub
+
+    Private Sub btnSetCursorScreenRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorScreenRight.Click
+        Display.CursorMoveMostRight_B()
+    End Sub
+
+    Private Sub btnSetCursorMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorMoveUp.Click
+        Display.CursorMoveUp_B()
+    End Sub
+
+    Private Sub btnSetCursorMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorMoveDown.Click
+        Display.CursorMoveDown_B()
+    End Sub
+
+    Private Sub btnSetCursorMoveLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorMoveLeft.Click
+        Display.CursorMoveLeft_B()
+    End Sub
+
+    Private Sub btnSetCursorMoveRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorMoveRight.Click
+        Display.CursorMoveRight_B()
+    End Sub
+
+    Private Sub btnSetCursorPosition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorPosition.Click
+        Display.CursorMoveSpecifiedPosition_B(nudRow.Value, nudCol.Value)
+    End Sub
+
+    Private Sub btnMsgSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMsgSend.Click
+        Display.SendMsg_A(txtEPSONMsg)
+    End Sub
+
+    ' The choice itself sends; ini fills the list before bRunFun is set.
+
+    Private Sub cobPeripheralDevice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobPeripheralDevice.SelectedIndexChanged
+        If bRunFun Then Display.SetPeriPheralDevice_B(cobPeripheralDevice.Text)
+    End Sub
+
+    Private Sub btnSwitchGroupA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitchGroupA.Click
+        Display.SwitchGroupA_B()
+    End Sub
+
+#End Region
+
+#Region "Send by ASCII"
+
+    Private Sub cobSelAscii_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobSelAscii.SelectedIndexChanged
+        If bRunFun Then Display.iniSendByAscii(cobSelAscii.Text)
+    End Sub
+
+    Private Sub btnFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFill.Click
+        txtFinal.Text = Display.GetFillLastValue(txtStart.Text)
+        Display.FillScreen(txtStart.Text, txtFinal.Text)
+    End Sub
+
+    Private Sub btnSendBlockAscii_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendBlockAscii.Click
+        Display.BreakFillScreen()
+    End Sub
+
+#End Region
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -1,0 +1,3 @@
+Public Class frmFirmwareUpdate
+
+End Class
