@@ -6,7 +6,7 @@ lists it first, before /dev/ttyS0) and the link is removed when this ends. Bytes
 together are one command; each is printed in hex with what it is, and answered the way the
 program waits for: ACK after a group-A frame, SOH text ETB for Get message, a version text for
 the firmware version. Plain text is kept as the text on display. The firmware loader answers
-<Esc>Load / 'x', XA, TPX / TZX and takes the image by XMODEM (checksum or CRC).
+<Esc>Load / 'x', XA, (T)PX / (T)ZX and takes the image by XMODEM (checksum or CRC).
 --silent: no answer to group-A frames, to see the program's FAILURE path.
 """
 import os, pty, select, signal, sys, tempfile, tty
@@ -51,9 +51,9 @@ class Display:
         if self.loader and data == b"XA\r":
             print("  erasing")
             return "erase firmware", b">"
-        if self.loader and data in (b"TPX\r\n", b"TZX\r\n"):
+        if self.loader and data.lstrip(b"T") in (b"PX\r\n", b"ZX\r\n"):
             self.xmodem, self.image, self.block = True, bytearray(), 1
-            return "begin upload (%s)" % ("encrypted" if data[1:2] == b"P" else "not encrypted"), bytes([ord('C'), NAK])
+            return "begin upload (%s)" % ("encrypted" if b"P" in data else "not encrypted"), bytes([ord('C'), NAK])
         if self.loader and data == b"R\r":
             self.loader = False
             return "reset", b""

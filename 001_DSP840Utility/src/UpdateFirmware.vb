@@ -81,10 +81,10 @@ Public Class UpdateFirmware
         AddHandler m_frmDownLoadFirmware.btnBrowse.Click, AddressOf btnBrowse_Click
         AddHandler m_frmDownLoadFirmware.btnSend.Click, AddressOf btnSend_Click
         AddHandler m_frmDownLoadFirmware.btnClose.Click, AddressOf btnClose_Click
-        ' The port name is read from this combo before its text is overwritten below.
+        ' The update goes out on the chosen port, and the Setting tab shows the loader's 19200, N,8,1.
         m_sp.setPortName(m_frmParent.cobComportSetting.Text)
         m_frmParent.cobBaudRateSetting.Text = "19200"
-        m_frmParent.cobComportSetting.Text = "N,8,1"
+        m_frmParent.cobTransportSetting.Text = "N,8,1"
         m_frmDownLoadFirmware.Show()
     End Sub
 
