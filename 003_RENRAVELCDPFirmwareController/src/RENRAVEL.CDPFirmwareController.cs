@@ -749,6 +749,10 @@ namespace RENRAVEL.CDPFirmwareController
 					}
 					break;
 			}
+
+			// The command's bytes are out: report it to the caller.
+			if (m_cCommandProcessingCompleted != null)
+				m_cCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(m_cSerialPort, _enmCommandType, null));
 		}
 		
 		public void Dispose()
