@@ -6,10 +6,6 @@ Imports DSP840_Utility.DSPModelNameSpace
 ''' </summary>
 Public Class FirmwareTests
 
-    Private Shared Function Hex(ByVal bytes As IEnumerable(Of Byte)) As String
-        Return BitConverter.ToString(bytes.ToArray()).Replace("-", " ")
-    End Function
-
     Private Shared Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).SingleOrDefault()
     End Function
@@ -58,8 +54,8 @@ Public Class FirmwareTests
             Dim packetLength As Integer = 131 + checkLength
             ' <Esc>Load, XA CR and the begin command come before the packets.
             Dim head As Integer = 5 + 3 + 4
-            Assert.Equal("1B 4C 6F 61 64 58 41 0D " & beginCommand, Hex(line.Take(head)))
-            Assert.Equal("04 52 0D", Hex(line.Skip(head + 3 * packetLength)))
+            Assert.Equal("1B 4C 6F 61 64 58 41 0D " & beginCommand, ProgramLine.Hex(line.Take(head)))
+            Assert.Equal("04 52 0D", ProgramLine.Hex(line.Skip(head + 3 * packetLength)))
             Dim padded = image.Concat(Enumerable.Repeat(CByte(26), 84)).ToArray()
             For block = 1 To 3
                 Dim packet = line.Skip(head + (block - 1) * packetLength).Take(packetLength).ToArray()
@@ -106,7 +102,7 @@ Public Class FirmwareTests
             OpenForm(Of frmPassword)().Close()
             Dim args As Object() = {data.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray(), New Byte() {}}
             GetType(UpdateFirmware).GetMethod(method).Invoke(update, args)
-            Assert.Equal(check, Hex(CType(args(1), Byte())))
+            Assert.Equal(check, ProgramLine.Hex(CType(args(1), Byte())))
         End Using
     End Sub
 End Class

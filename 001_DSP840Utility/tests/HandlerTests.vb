@@ -6,10 +6,6 @@ Imports DSP840_Utility.DSPModelNameSpace
 ''' </summary>
 Public Class HandlerTests
 
-    Private Shared Function Hex(ByVal bytes() As Byte) As String
-        Return BitConverter.ToString(bytes).Replace("-", " ")
-    End Function
-
     <Theory>
     <InlineData("btnSetBaudRateTransport", "04 01 42 30 4E 17", "Set BaudRate AND Parity SUCCESS")>
     <InlineData("btnSetNationCode", "04 01 49 30 17", "Set InterNation Code Table SUCCESS")>
@@ -42,7 +38,7 @@ Public Class HandlerTests
         Using program As New ProgramLine()
             program.Line.Answer = AddressOf ProgramLine.AckFrames
             program.Click(button)
-            Assert.Equal(bytes, Hex(program.Line.TakeReceived()))
+            Assert.Equal(bytes, ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal(status, program.Form.txtStatus.Text)
         End Using
     End Sub
@@ -72,7 +68,7 @@ Public Class HandlerTests
         Using program As New ProgramLine()
             program.Line.Answer = Function(chunk) Text.Encoding.ASCII.GetBytes("V1.23")
             program.Click("btnSetFirmwareVersion")
-            Assert.Equal("04 01 56 17", Hex(program.Line.TakeReceived()))
+            Assert.Equal("04 01 56 17", ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal("V1.23", program.Form.txtFirmwareVersion.Text)
             Assert.Equal("Get FirmwareVersion SUCCESS", program.Form.txtStatus.Text)
         End Using
@@ -92,7 +88,7 @@ Public Class HandlerTests
             Assert.Equal("Hello", program.Form.txtEPSONMsg.Text)
             program.Form.txtBRANOVIKMsg.Text = ""
             program.Click("btnGetMsg")
-            Assert.Equal("48 65 6C 6C 6F 04 01 54 17", Hex(program.Line.TakeReceived()))
+            Assert.Equal("48 65 6C 6C 6F 04 01 54 17", ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal("Hello", program.Form.txtBRANOVIKMsg.Text)
             Assert.Equal("Get Display View Msg SUCCESS", program.Form.txtStatus.Text)
             program.Form.txtEPSONMsg.Text = "Bye"
@@ -105,7 +101,7 @@ Public Class HandlerTests
     Public Sub ChoosingAPeripheralDeviceSendsIt()
         Using program As New ProgramLine()
             program.Form.cobPeripheralDevice.SelectedIndex = 1
-            Assert.Equal("1B 3D 02", Hex(program.Line.TakeReceived()))
+            Assert.Equal("1B 3D 02", ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal("Set EPSON PeriPheral Device (B) SUCCESS", program.Form.txtStatus.Text)
         End Using
     End Sub
@@ -119,7 +115,7 @@ Public Class HandlerTests
             Dim code65 = f.Send_by_ASCII_TabPage.Controls.OfType(Of Button).Single(Function(b) b.Name = "" AndAlso b.TabIndex = 65)
             Assert.Equal("41", code65.Text)
             code65.PerformClick()
-            Assert.Equal("41", Hex(program.Line.TakeReceived()))
+            Assert.Equal("41", ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal("Send By ASCII:41 SUCCESS", f.txtStatus.Text)
             f.txtStart.Text = "41"
             program.Click("btnFill")
@@ -128,7 +124,7 @@ Public Class HandlerTests
             Assert.Equal("Fill ASCII Code SUCCESS", f.txtStatus.Text)
             f.txtInputAscii.Text = "7F"
             program.Click("btnSendBlockAscii")
-            Assert.Equal("7F", Hex(program.Line.TakeReceived()))
+            Assert.Equal("7F", ProgramLine.Hex(program.Line.TakeReceived()))
             Assert.Equal("Break Fill Screen SUCCESS", f.txtStatus.Text)
         End Using
     End Sub

@@ -46,6 +46,11 @@ Public Class ProgramLine
         Return If(chunk(0) = DSPModel.EOT, New Byte() {DSPModel.ACK}, Nothing)
     End Function
 
+    ''' <summary>Bytes as hex pairs, "04 01 56 17".</summary>
+    Public Shared Function Hex(ByVal bytes As IEnumerable(Of Byte)) As String
+        Return BitConverter.ToString(bytes.ToArray()).Replace("-", " ")
+    End Function
+
     Public Shared Sub ClearSettings()
         Try
             DeleteSetting(Title, "Settings")

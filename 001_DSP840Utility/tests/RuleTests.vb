@@ -7,10 +7,6 @@ Imports DSPClass
 ''' </summary>
 Public Class RuleTests
 
-    Private Shared Function Hex(ByVal bytes() As Byte) As String
-        Return BitConverter.ToString(bytes).Replace("-", " ")
-    End Function
-
     <Fact>
     Public Sub GroupAFramesReportFailureWhenTheDisplayIsSilent()
         Using program As New ProgramLine()
@@ -49,10 +45,10 @@ Public Class RuleTests
             Assert.Equal(first, btn.Text)
             program.Click(button)
             Assert.Equal(second, btn.Text)
-            Assert.Equal(firstBytes, Hex(program.Line.TakeReceived()))
+            Assert.Equal(firstBytes, ProgramLine.Hex(program.Line.TakeReceived()))
             program.Click(button)
             Assert.Equal(first, btn.Text)
-            Assert.Equal(secondBytes, Hex(program.Line.TakeReceived()))
+            Assert.Equal(secondBytes, ProgramLine.Hex(program.Line.TakeReceived()))
         End Using
     End Sub
 
@@ -69,7 +65,7 @@ Public Class RuleTests
             program.Form.txtBlockSymbol.Text = separator
             program.Form.txtInputAscii.Text = input
             program.Display.BreakFillScreen()
-            Assert.Equal(bytes, Hex(program.Line.TakeReceived()))
+            Assert.Equal(bytes, ProgramLine.Hex(program.Line.TakeReceived()))
         End Using
     End Sub
 
