@@ -77,9 +77,11 @@ Public Class HandlerTests
     <Fact>
     Public Sub SendThenGetBringsTheTextBack()
         Using program As New ProgramLine()
-            Dim shown As Byte() = {}
+            ' Send and Get may reach the line as one chunk: the bytes before an EOT are the shown text.
+            Dim shown As New List(Of Byte)
             program.Line.Answer = Function(chunk)
-                                      If chunk(0) <> DSPModel.EOT Then shown = chunk : Return Nothing
+                                      shown.AddRange(chunk.TakeWhile(Function(b) b <> DSPModel.EOT))
+                                      If Not chunk.Contains(DSPModel.EOT) Then Return Nothing
                                       Return {DSPModel.SOH}.Concat(shown).Concat({DSPModel.ETB}).ToArray()
                                   End Function
             program.Form.txtBRANOVIKMsg.Text = "Hello"
