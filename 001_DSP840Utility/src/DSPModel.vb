@@ -226,10 +226,9 @@ Public Class DSPModel
             isExists = .Items.Contains(sysValue)
 
             If (isExists = False) Then
-                ' If the saved value is not in the list, the first item is shown. The combo must
-                ' hold at least one item, which matters for the COM port list on a machine with no
-                ' ports.
-                .Text = .Items(0).ToString
+                ' If the saved value is not in the list, the first item is shown. An empty list,
+                ' such as the COM ports of a machine with none, shows nothing.
+                If .Items.Count > 0 Then .Text = .Items(0).ToString
             Else
                 .Text = sysValue
             End If
@@ -475,8 +474,8 @@ Public Class DSPModel
             For index = lb To ub
                 .Items.Add(items(index))
             Next
-            ' As above, the array must hold at least one entry.
-            .Text = items(lb)
+            ' An empty list, such as the ports of a machine with none, leaves the text as it is.
+            If ub >= lb Then .Text = items(lb)
         End With
     End Sub
 
@@ -539,7 +538,8 @@ Public Class DSPModel
         iniComboBox(m_MainForm.cobComportSetting, saComName)
     End Sub
     Public Sub ChangeCOMPort(ByVal newComPort As String)
-        m_SP.setPortName(newComPort)
+        ' No name, as on a machine with no ports, keeps the port that RS232 started with.
+        If newComPort <> "" Then m_SP.setPortName(newComPort)
     End Sub
 
     Public Sub ChangeBaudRate(ByVal newBaudRate As String)
@@ -1080,7 +1080,7 @@ Public Class DSPModel
         Dim sSend As String
         Dim ba(0) As Byte
         Dim iComBase As Integer
-        Dim bSep As Integer
+        Dim bSep As Double
 
 
         sSend = m_MainForm.txtInputAscii.Text
@@ -1192,8 +1192,9 @@ Public Class DSPModel
                 final_v = Val(final)
         End Select
 
-        ' If either end is out of range, a message box is shown and nothing is sent.
-        If start_v > 255 Or final_v > 255 Or start_v < 0 Or final_v < 0 Then
+        ' If either end is out of range, or the start is above the final value, a message box is
+        ' shown and nothing is sent.
+        If start_v > 255 Or final_v > 255 Or start_v < 0 Or final_v < 0 Or start_v > final_v Then
 
             MsgBox("超出範圍", MsgBoxStyle.Exclamation, m_MainForm.Text)
             Exit Sub

@@ -81,8 +81,9 @@ Public Class UpdateFirmware
         AddHandler m_frmDownLoadFirmware.btnBrowse.Click, AddressOf btnBrowse_Click
         AddHandler m_frmDownLoadFirmware.btnSend.Click, AddressOf btnSend_Click
         AddHandler m_frmDownLoadFirmware.btnClose.Click, AddressOf btnClose_Click
-        ' The update goes out on the chosen port, and the Setting tab shows the loader's 19200, N,8,1.
-        m_sp.setPortName(m_frmParent.cobComportSetting.Text)
+        ' The update goes out on the chosen port, if any, and the Setting tab shows the loader's
+        ' 19200, N,8,1.
+        If m_frmParent.cobComportSetting.Text <> "" Then m_sp.setPortName(m_frmParent.cobComportSetting.Text)
         m_frmParent.cobBaudRateSetting.Text = "19200"
         m_frmParent.cobTransportSetting.Text = "N,8,1"
         m_frmDownLoadFirmware.Show()
@@ -329,6 +330,7 @@ KeepOff:
             ret = m_sp.TransferCommandAndReply(SendBuffer, RetBytes, 0, 500, 6)
             If ret <> 0 Then
                 MsgBox("Firmware Update FAILED!! [ Message: " & DSPERR.ErrorMessage(ret) & " ]", MsgBoxStyle.Exclamation, m_frmParent.Text)
+                br.Close()
                 m_sp.COMClose()
                 setProcessValue(0)
                 Exit Sub
@@ -341,31 +343,41 @@ KeepOff:
                 DataBlock(s) = 26
             Next
         Next
-        EndSendData()
+        br.Close()
+        ret = EndSendData()
         m_sp.COMClose()
-        MsgBox("DownLoad Firmware Success!!", MsgBoxStyle.OkOnly, m_frmParent.Text)
+        If ret <> 0 Then
+            MsgBox("Firmware Update FAILED!! [ Message: " & DSPERR.ErrorMessage(ret) & " ]", MsgBoxStyle.Exclamation, m_frmParent.Text)
+        Else
+            MsgBox("DownLoad Firmware Success!!", MsgBoxStyle.OkOnly, m_frmParent.Text)
+        End If
         m_frmDownLoadFirmware.pbDownLoadProgress.Value = 0
     End Sub
 
     ''' <summary>
-    ''' EOT (4) is resent until Receive returns 0, and only then is "R&lt;CR&gt;" sent.
+    ''' EOT (4) is resent until Receive returns 0, and only then is "R&lt;CR&gt;" sent. After 10
+    ''' unanswered EOTs it gives up and returns Receive's failure.
     ''' </summary>
-    Public Sub EndSendData()
+    Public Function EndSendData() As Integer
         Dim EotCmd(0) As Byte
         Dim ResetCmd(1) As Byte
         Dim RetBytes(0) As Byte
         Dim ret As Integer = -1
         Dim count As Integer = 0
+        Dim tries As Integer = 0
         EotCmd(0) = 4
         Do
             ret = m_sp.TransferCommand(EotCmd)
             ret = m_sp.Receive(RetBytes, count, 5, 62)
-        Loop While ret <> 0
+            tries = tries + 1
+        Loop While ret <> 0 And tries < 10
+        If ret <> 0 Then Return ret
         ResetCmd(0) = 82
         ResetCmd(1) = 13
         m_sp.TransferCommand(ResetCmd)
         setProcessValue(0)
-    End Sub
+        Return ret
+    End Function
 
     ''' <summary>
     ''' CRC-16 with polynomial &amp;H1021 (4129), starting at 0, data bits taken high first, as

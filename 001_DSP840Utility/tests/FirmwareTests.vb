@@ -69,6 +69,30 @@ Public Class FirmwareTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AnUnansweredEndOfTransferIsReportedAsFailed()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "firmware.BIN")
+        IO.File.WriteAllBytes(file, New Byte(127) {})
+        Using program As New ProgramLine(), boxes As New MessageBoxes()
+            ' The loader takes the block, then leaves the first 10 EOTs unanswered.
+            Dim eots As Integer = 0
+            program.Line.Answer = Function(chunk)
+                                      If chunk(0) = DSPModel.EOT Then
+                                          eots += 1
+                                          If eots <= 10 Then Return Nothing
+                                      End If
+                                      Return Loader(chunk)
+                                  End Function
+            Dim download = StartUpdate(program, "branovik")
+            download.txtFilePath.Text = file
+            download.btnSend.PerformClick()
+            download.Close()
+            Assert.Equal(10, eots)
+            Assert.Contains("Firmware Update FAILED!! [ Message: ERR_RECEIVE_FAIL ]", boxes.Texts)
+            Assert.EndsWith("04", ProgramLine.Hex(program.Line.TakeReceived()))
+        End Using
+    End Sub
+
     ''' <summary>CRC-16/XMODEM, high byte first, as the test's own reckoning.</summary>
     Private Shared Function Crc16(ByVal data() As Byte) As Byte()
         Dim crc As Integer = 0

@@ -58,6 +58,7 @@ Public Class RuleTests
     <InlineData("Decimal", True, ",", "65,300", "")>
     <InlineData("Hexadecimal", True, ";", "41;FF", "41 FF")>
     <InlineData("Hexadecimal+Symbol", False, "", "1B", "1B")>
+    <InlineData("Hexadecimal", False, "", "1FF", "")>
     Public Sub BreakFillScreenReadsTheInputInTheView(ByVal view As String, ByVal block As Boolean, ByVal separator As String, ByVal input As String, ByVal bytes As String)
         Using program As New ProgramLine()
             program.Form.cobSelAscii.Text = view
@@ -78,6 +79,16 @@ Public Class RuleTests
         Using program As New ProgramLine()
             program.Form.cobSelAscii.Text = view
             Assert.Equal(last, program.Display.GetFillLastValue(start))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FillRefusesAStartAboveTheFinalValue()
+        Using program As New ProgramLine(), boxes As New MessageBoxes()
+            program.Form.cobSelAscii.Text = "Decimal"
+            program.Display.FillScreen("72", "33")
+            Assert.Contains("超出範圍", boxes.Texts)
+            Assert.Empty(program.Line.TakeReceived())
         End Using
     End Sub
 

@@ -15,4 +15,26 @@ Public Class StartTests
             Assert.Equal(Enumerable.Range(0, 256), codeButtons.Select(Function(b) b.TabIndex).OrderBy(Function(i) i))
         End Using
     End Sub
+
+    ''' <summary>The start's steps for the port combo, on a machine whose port list is empty.</summary>
+    Private Class NoPortsModel
+        Inherits DSP840_Utility.DSPModelNameSpace.DSPModel
+        Public Sub New(ByVal form As DSP840_Utility.frmMain)
+            MyBase.New(form, form.Text)
+        End Sub
+        Public Sub FillPorts()
+            iniComboBox(m_MainForm.cobComportSetting, New String() {})
+            ReadUserInfo()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub NoSerialPortsLeaveThePortUnchosen()
+        Using program As New ProgramLine(savePort:=False)
+            Dim model As New NoPortsModel(program.Form)
+            model.FillPorts()
+            Assert.Equal("", program.Form.cobComportSetting.Text)
+            model.ChangeCOMPort(program.Form.cobComportSetting.Text)
+        End Using
+    End Sub
 End Class

@@ -23,7 +23,9 @@ Public Class RS232
     Public Sub New()
 
         '建立通訊物件
-        m_rs232 = New IO.Ports.SerialPort(GetPortName(0), 19200, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
+        ' The first port listed, or COM1, the program's default port, on a machine with none.
+        Dim saPort() As String = GetPortName()
+        m_rs232 = New IO.Ports.SerialPort(If(saPort.Length > 0, saPort(0), "COM1"), 19200, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
 
     End Sub
 
