@@ -191,6 +191,11 @@ namespace RENRAVEL.CDPFirmwareController
 		/// </summary>
 		private System.Text.StringBuilder m_sbData = null;
 
+		/// <summary>
+		/// The part of the 8-character version reply received so far
+		/// </summary>
+		private string m_strVersionData = string.Empty;
+
 		private Controller()
 		{
 		}	
@@ -232,6 +237,7 @@ namespace RENRAVEL.CDPFirmwareController
 			// The command is recorded so that DataReceived knows to collect an 8-character version
 			// reply.
 			m_enmCurrnetExtendedCDPCommandType = _enmExtendedCommandType;
+			m_strVersionData = string.Empty;
 			
 			switch (_enmExtendedCommandType)
 			{
@@ -304,24 +310,32 @@ namespace RENRAVEL.CDPFirmwareController
 
 				// This runs inside the DataReceived handler, so the whole upload, with its
 				// blocking reads, happens on the serial port's event thread and holds up further
-				// DataReceived events until it returns.
-				StartFirmwareUpdate();
+				// DataReceived events until it returns. An error there ends the upload as failed
+				// instead of ending the process.
+				try
+				{
+					StartFirmwareUpdate();
+				}
+				catch (Exception ex)
+				{
+					if (m_cExtendedCommandProcessingCompleted != null)
+						m_cExtendedCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(m_cSerialPort, ExtendedCDPCommandType.FirmwareDownload, new FirmwareUpdatingData(ex.Message, 0, 0, false)));
+				}
 			}
 			else if (m_enmCurrnetExtendedCDPCommandType == ExtendedCDPCommandType.VersionCheck)
 			{
-				while (cSerialPort.BytesToRead > 0)
+				// The version reply is 8 characters, counting the first one read above. It may come
+				// over several events, so the part read so far is kept in m_strVersionData.
+				m_strVersionData += strReceiveData;
+				while (m_strVersionData.Length < 8 && cSerialPort.BytesToRead > 0)
+					m_strVersionData += (char)cSerialPort.ReadChar();
+
+				if (m_strVersionData.Length == 8)
 				{
-					strReceiveData += (char)cSerialPort.ReadChar();
+					if (m_cExtendedCommandProcessingCompleted != null)
+						m_cExtendedCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(cSerialPort, ExtendedCDPCommandType.VersionCheck, m_strVersionData));
 
-					// The version reply is 8 characters, counting the first one read above. If
-					// fewer are buffered, the partial string is lost when the handler returns.
-					if (strReceiveData.Length == 8)
-					{
-						if (m_cExtendedCommandProcessingCompleted != null)
-							m_cExtendedCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(cSerialPort, ExtendedCDPCommandType.VersionCheck, strReceiveData));
-
-						break;
-					}
+					m_strVersionData = string.Empty;
 				}
 			}
 		}
@@ -357,9 +371,9 @@ namespace RENRAVEL.CDPFirmwareController
 			
 			int intLoopCnt = 0;
 			const int intTotalByte = 256;
-			// Only full 256-character blocks are counted. For example, 1000 characters gives 3,
-			// and the trailing 232 still go out as a fourth block.
-			int intTotalCnt = m_sbData.Length / intTotalByte;
+			// A short last block counts too. For example, 1000 characters gives 4, the last
+			// holding 232.
+			int intTotalCnt = (m_sbData.Length + intTotalByte - 1) / intTotalByte;
 
 			// 펌웨어 데이터가 남아있는 동안 256 바이트 단위로 반복 (intLoopCnt 는 현재까지 전송 횟수)
 			while (m_sbData.Length > 0)
@@ -403,10 +417,6 @@ namespace RENRAVEL.CDPFirmwareController
 					byteData[0] = (byte)((intLoopCnt) & 0xff);
 					CommandFirmware(byteData);
 
-					// This is incremented on every send, resends included, so a resent block
-					// carries the next number and the progress count includes retries.
-					intLoopCnt++;
-
 					int intByteCnt = 0;
 
 					// total check sum
@@ -440,8 +450,11 @@ namespace RENRAVEL.CDPFirmwareController
 						break;
 				}
 
-				// Progress is reported after each acknowledged block. m_intCurrentCnt is the send
-				// counter, not the block index.
+				// The number moves on only once a block is acknowledged, so a resent block keeps its
+				// number. Progress is reported after each acknowledged block: m_intCurrentCnt is the
+				// count of blocks acknowledged.
+				intLoopCnt++;
+
 				if (m_cExtendedCommandProcessingCompleted != null)
 					m_cExtendedCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(m_cSerialPort, ExtendedCDPCommandType.FirmwareDownload, new FirmwareUpdatingData("Processing...", intTotalCnt, intLoopCnt, true)));
 			}

@@ -13,8 +13,10 @@ namespace RENRAVEL.CDPFirmwareController.Tests
 	/// </summary>
 	public class ControllerTests
 	{
-		[Fact]
-		public void VersionCheckReportsTheEightCharacterReply()
+		[Theory]
+		[InlineData(8)]
+		[InlineData(3)]
+		public void VersionCheckReportsTheEightCharacterReply(int _intFirstPart)
 		{
 			using (Pty cPty = new Pty())
 			using (Controller cController = new Controller(new SerialPort(cPty.Path)))
@@ -24,7 +26,10 @@ namespace RENRAVEL.CDPFirmwareController.Tests
 				cController.ExtendedCommandProcessingCompleted += (_objSender, _cEventArgs) => { cResult = _cEventArgs; cDone.Set(); };
 				cController.ExtendedCommandFirmware(ExtendedCDPCommandType.VersionCheck);
 				Assert.Equal(new byte[] { 0x1B, 0x56 }, cPty.Read(2));
-				cPty.Write(Encoding.ASCII.GetBytes("CDP V1.0"));
+				// The reply may come in two parts, as a serial line often gives it.
+				cPty.Write(Encoding.ASCII.GetBytes("CDP V1.0".Substring(0, _intFirstPart)));
+				Thread.Sleep(1000);
+				cPty.Write(Encoding.ASCII.GetBytes("CDP V1.0".Substring(_intFirstPart)));
 				Assert.True(cDone.Wait(5000));
 				Assert.Equal(ExtendedCDPCommandType.VersionCheck, cResult.WorkingExtendedCommandType);
 				Assert.Equal("CDP V1.0", cResult.ResultData);
@@ -107,11 +112,12 @@ namespace RENRAVEL.CDPFirmwareController.Tests
 
 				byte[] bytePadded = byteImage.Concat(new byte[106]).ToArray();
 				byte[][] byteExpected = { bytePadded.Take(128).ToArray(), bytePadded.Take(128).ToArray(), bytePadded.Skip(128).ToArray() };
+				// The resend after the wrong sum keeps its number.
+				byte[] byteNumbers = { 0, 0, 1 };
 				for (int intBlock = 0; intBlock < 3; intBlock++)
 				{
 					byte[] byteBlock = lstBlocks[intBlock];
-					// The resend after the wrong sum carries the next number.
-					Assert.Equal(new byte[] { 0, (byte)intBlock }, byteBlock.Take(2));
+					Assert.Equal(new byte[] { 0, byteNumbers[intBlock] }, byteBlock.Take(2));
 					Assert.Equal(byteExpected[intBlock], byteBlock.Skip(2).Take(128));
 					Assert.Equal((byte)byteExpected[intBlock].Sum(b => b), byteBlock[130]);
 				}
@@ -119,10 +125,35 @@ namespace RENRAVEL.CDPFirmwareController.Tests
 				cPty.Write((byte)'@');
 				Assert.True(cEnded.Wait(5000));
 				Assert.Equal(new[] { "Try Updating", "Processing...", "Processing...", "Complete..." }, lstProgress.Select(d => d.m_strMessage));
-				Assert.Equal(new[] { 2, 3, 3 }, lstProgress.Skip(1).Select(d => d.m_intCurrentCnt));
-				Assert.Equal(1, lstProgress[3].m_intTotalCnt);
+				Assert.Equal(new[] { 1, 2, 2 }, lstProgress.Skip(1).Select(d => d.m_intCurrentCnt));
+				Assert.Equal(2, lstProgress[3].m_intTotalCnt);
 				byte[] byteRest = cPty.Read(300);
 				Assert.Equal(new byte[] { 0x1B, 0x40 }, byteRest.SkipWhile(b => b == 0xFF));
+			}
+		}
+
+		[Fact]
+		public void FirmwareUploadFailsWhenTheHandshakeIsWrong()
+		{
+			using (Pty cPty = new Pty())
+			using (Controller cController = new Controller(new SerialPort(cPty.Path)))
+			{
+				ManualResetEventSlim cEnded = new ManualResetEventSlim();
+				Controller.FirmwareUpdatingData stLast = new Controller.FirmwareUpdatingData();
+				cController.ExtendedCommandProcessingCompleted += (_objSender, _cEventArgs) =>
+				{
+					stLast = (Controller.FirmwareUpdatingData)_cEventArgs.ResultData;
+					if (!stLast.m_bIsRunning)
+						cEnded.Set();
+				};
+				cController.SetFirmwareData(new StringBuilder(new string('A', 256)));
+				cController.ExtendedCommandFirmware(ExtendedCDPCommandType.FirmwareDownload);
+				Assert.Equal(new byte[] { 0x1B, 0x46 }, cPty.Read(2));
+				cPty.Write((byte)'^');
+				Assert.Equal(new byte[] { (byte)'$' }, cPty.Read(1));
+				cPty.Write(Encoding.ASCII.GetBytes("CDP01!!"));
+				Assert.True(cEnded.Wait(5000));
+				Assert.Equal("Response Error", stLast.m_strMessage);
 			}
 		}
 
