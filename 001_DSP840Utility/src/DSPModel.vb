@@ -538,8 +538,7 @@ Public Class DSPModel
         iniComboBox(m_MainForm.cobComportSetting, saComName)
     End Sub
     Public Sub ChangeCOMPort(ByVal newComPort As String)
-        ' No name, as on a machine with no ports, keeps the port that RS232 started with.
-        If newComPort <> "" Then m_SP.setPortName(newComPort)
+        m_SP.setPortName(newComPort)
     End Sub
 
     Public Sub ChangeBaudRate(ByVal newBaudRate As String)

@@ -81,9 +81,8 @@ Public Class UpdateFirmware
         AddHandler m_frmDownLoadFirmware.btnBrowse.Click, AddressOf btnBrowse_Click
         AddHandler m_frmDownLoadFirmware.btnSend.Click, AddressOf btnSend_Click
         AddHandler m_frmDownLoadFirmware.btnClose.Click, AddressOf btnClose_Click
-        ' The update goes out on the chosen port, if any, and the Setting tab shows the loader's
-        ' 19200, N,8,1.
-        If m_frmParent.cobComportSetting.Text <> "" Then m_sp.setPortName(m_frmParent.cobComportSetting.Text)
+        ' The update goes out on the chosen port, and the Setting tab shows the loader's 19200, N,8,1.
+        m_sp.setPortName(m_frmParent.cobComportSetting.Text)
         m_frmParent.cobBaudRateSetting.Text = "19200"
         m_frmParent.cobTransportSetting.Text = "N,8,1"
         m_frmDownLoadFirmware.Show()

@@ -108,7 +108,8 @@ Public Class RS232
 
     '設定使用的port
     Public Sub setPortName(ByVal newPortName As String)
-        m_rs232.PortName = newPortName
+        ' No name, as the port list gives on a machine with no ports, keeps the port as it is.
+        If newPortName <> "" Then m_rs232.PortName = newPortName
     End Sub
 
     '會自動依新增大小排列並儲存在array
