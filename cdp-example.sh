@@ -4,6 +4,6 @@ cd "$(dirname "$0")"
 python3 stubs/cdp_display.py &
 stand_in=$!
 sleep 1
-dotnet run --project 003_RENRAVELCDPFirmwareController/example -- /dev/ttyCDP0 "$@"
+dotnet run --project RENRAVEL.CDPFirmwareController/example -- /dev/ttyCDP0 "$@"
 sleep 1
 kill $stand_in

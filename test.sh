@@ -6,5 +6,5 @@ bash stubs/build.sh
 dotnet build DSP840Utility.slnx
 xvfb-run -a env LD_LIBRARY_PATH=$PWD/stubs LD_PRELOAD=$PWD/stubs/libptyserial.so \
 	mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-	001_DSP840Utility/tests/bin/Debug/net48/DSP840Utility.Tests.dll -parallel none
-dotnet test 003_RENRAVELCDPFirmwareController/tests --no-build
+	DSP840Utility/tests/bin/Debug/net48/DSP840Utility.Tests.dll -parallel none
+dotnet test RENRAVEL.CDPFirmwareController/tests --no-build
