@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' gpOperation is declared WithEvents, so renaming or retyping that field means updating this
     ''' clause too.
     ''' </summary>
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gpOperation.Enter
+    Private Sub gpOperation_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gpOperation.Enter
 
     End Sub
 

@@ -5,7 +5,7 @@ Partial Class frmMain
     ''' The Handles clause ties this method to cobSelTransport; the method name plays no part in
     ''' that. With an empty body, a transport selection change does nothing here.
     ''' </summary>
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobSelTransport.SelectedIndexChanged
+    Private Sub cobSelTransport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cobSelTransport.SelectedIndexChanged
 
     End Sub
 
