@@ -208,7 +208,7 @@ Public Class UpdateFirmware
                 cmd(0) = 90 'TZX
             Case Else
                 strDSPAcknowlege = "Unknown Firmware Code Item!!"
-                MsgBox(strDSPAcknowlege, MsgBoxStyle.Exclamation, CType(m_frmParent, Form).Text)
+                MsgBox(strDSPAcknowlege, MsgBoxStyle.Exclamation, m_frmParent.Text)
                 Exit Sub
         End Select
 
@@ -232,7 +232,7 @@ Public Class UpdateFirmware
         If itemsPos <> 0 Then
 
 
-            MsgBox(strDSPAcknowlege & " Load", MsgBoxStyle.Exclamation, CType(m_frmParent, Form).Text)
+            MsgBox(strDSPAcknowlege & " Load", MsgBoxStyle.Exclamation, m_frmParent.Text)
             ' When neither gives a good reply, "R<CR>" is sent and the update stops.
             itemsPos = m_sp.TransferCommand(New Byte() {82, 13})
             GoTo KeepOff
@@ -243,7 +243,7 @@ Public Class UpdateFirmware
 
         If (itemsPos <> 0) Then
 
-            MsgBox(strDSPAcknowlege & " Erase", MsgBoxStyle.Exclamation, CType(m_frmParent, Form).Text)
+            MsgBox(strDSPAcknowlege & " Erase", MsgBoxStyle.Exclamation, m_frmParent.Text)
             GoTo KeepOff
         End If
 
@@ -269,7 +269,7 @@ Public Class UpdateFirmware
         End Select
 
 
-        MsgBox(strDSPAcknowlege & " BeginUpload", MsgBoxStyle.Exclamation, CType(m_frmParent, Form).Text)
+        MsgBox(strDSPAcknowlege & " BeginUpload", MsgBoxStyle.Exclamation, m_frmParent.Text)
 KeepOff:
         Exit Sub
 

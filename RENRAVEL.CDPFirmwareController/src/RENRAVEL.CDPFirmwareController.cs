@@ -209,15 +209,8 @@ namespace RENRAVEL.CDPFirmwareController
 			// The handler is attached before Open, so no DataReceived event can be raised before
 			// it is in place.
 			m_cSerialPort.DataReceived += new SerialDataReceivedEventHandler(m_cSerialPort_DataReceived);
-			
-			try
-			{
-				m_cSerialPort.Open();
-			}
-			catch
-			{
-				throw;
-			}
+
+			m_cSerialPort.Open();
 		}
 		/// <summary>
 		/// CDP에 직접 Command를 쏴줌.
@@ -446,7 +439,7 @@ namespace RENRAVEL.CDPFirmwareController
 					CommandFirmware(byteData);
 
 					// 응답값이 0x7E 이면 체크섬 일치
-					if ((ushort)m_cSerialPort.BaseStream.ReadByte() == 0x7E)// check sum
+					if (m_cSerialPort.BaseStream.ReadByte() == 0x7E)// check sum
 						break;
 				}
 
