@@ -853,7 +853,7 @@ Public Class DSPModel
 
         ' This sends ESC followed by the table byte for the chosen printer state. It has no frame
         ' and no reply check.
-        ba(0) = &H1B
+        ba(0) = ESC
         m_sFindKey = DeviceStatus
         sOperationCmd = Array.Find(m_staBRANOVIKPeripheralDevice, AddressOf SearchDataFormCmdData)
         ba(1) = sOperationCmd.CmdHex
@@ -861,9 +861,8 @@ Public Class DSPModel
     End Sub
 
     Public Overridable Sub SwitchGroupB_A()
-        ' &H1B is ESC and &H1F is US, as defined above. Group B commands use these prefixes with
-        ' no ETB terminator.
-        Dim bSwitchGroupB() As Byte = {&H1B, &H5A, &H31}
+        ' Group B commands begin with ESC or US and have no ETB terminator.
+        Dim bSwitchGroupB() As Byte = {ESC, &H5A, &H31}
         m_MainForm.txtStatus.Text = "Switch Group B " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSwitchGroupB))
     End Sub
     Public Sub SetTxtStatus(ByVal HandleName As String, ByVal HandleResult As String)
@@ -901,7 +900,7 @@ Public Class DSPModel
         Dim sOperationCmd As COMMANDDATA
 
 
-        ba(0) = &H1B
+        ba(0) = ESC
         ' This sends ESC, &H3D, then 1 to 3 from the peripheral table.
         ba(1) = &H3D
         m_sFindKey = PeripheralDevice
@@ -911,7 +910,7 @@ Public Class DSPModel
     End Sub
 
     Public Overridable Sub InitDisplay_B()
-        Dim bInitDisp() As Byte = {&H1B, &H40}
+        Dim bInitDisp() As Byte = {ESC, &H40}
         m_MainForm.txtStatus.Text = "Inittialization Display (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bInitDisp))
     End Sub
 
@@ -920,7 +919,7 @@ Public Class DSPModel
         Dim ba(2) As Byte
         Dim sOperationCmd As COMMANDDATA
 
-        ba(0) = &H1B
+        ba(0) = ESC
         ba(1) = &H52
         m_sFindKey = international
         sOperationCmd = Array.Find(m_staOperationNational, AddressOf SearchDataFormCmdData)
@@ -931,7 +930,7 @@ Public Class DSPModel
 
 
     Public Overridable Sub SwitchGroupA_B()
-        Dim bSwitchGroupA() As Byte = {&H1B, &H5A, &H30}
+        Dim bSwitchGroupA() As Byte = {ESC, &H5A, &H30}
         m_MainForm.txtStatus.Text = "Switch Group A (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSwitchGroupA))
     End Sub
 
@@ -940,7 +939,7 @@ Public Class DSPModel
         Dim ba(1) As Byte
         Dim sOperationCmd As COMMANDDATA
 
-        ba(0) = &H1F
+        ba(0) = US
 
         m_sFindKey = dispMode
         sOperationCmd = Array.Find(m_staOperationMode, AddressOf SearchDataFormCmdData)
@@ -952,7 +951,7 @@ Public Class DSPModel
         Dim ba(2) As Byte
         m_MainForm.txtStatus.Text = btn.Text & " (B) "
 
-        ba(0) = &H1F
+        ba(0) = US
         ba(1) = &H43
 
         ' The button caption holds the current state. A caption other than these two sends a third
@@ -970,7 +969,7 @@ Public Class DSPModel
 
 
     Public Overridable Sub SetBlinkSpeed_B(ByVal blinkspeed As Integer)
-        Dim bSetBlink() As Byte = {&H1F, &H45, 0}
+        Dim bSetBlink() As Byte = {US, &H45, 0}
 
         ' Convert.ToByte raises an OverflowException outside 0 to 255. nudBlink and nudExpand are
         ' limited to that range.
@@ -980,7 +979,7 @@ Public Class DSPModel
     End Sub
 
     Public Overridable Sub SetExpand_B(ByVal Expand As Integer)
-        Dim bSetExpand() As Byte = {&H1B, &H74, 0}
+        Dim bSetExpand() As Byte = {ESC, &H74, 0}
 
         bSetExpand(2) = Convert.ToByte(Expand)
         m_MainForm.txtStatus.Text = "Set Code Page (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSetExpand))
@@ -993,7 +992,7 @@ Public Class DSPModel
 
         ReverseText = btn.Text
 
-        ba(0) = &H1F
+        ba(0) = US
         ba(1) = &H72
 
         ' Same rule as SetCursorMode_B: the caption is the state, and an unknown caption sends 0
@@ -1011,26 +1010,26 @@ Public Class DSPModel
     End Sub
 
     Public Overridable Sub SelfTest_B()
-        Dim bSelfTest() As Byte = {&H1F, &H40}
+        Dim bSelfTest() As Byte = {US, &H40}
         m_MainForm.txtStatus.Text = "SelfTest (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bSelfTest))
     End Sub
 
     Public Overridable Sub CursorMoveUp_B()
-        Dim bCursorMoveUp() As Byte = {&H1F, &HA}
+        Dim bCursorMoveUp() As Byte = {US, &HA}
         m_MainForm.txtStatus.Text = "Cursor Move Up (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveUp))
     End Sub
 
     Public Overridable Sub CursorMoveMostRight_B()
-        Dim bCursorMoveMostRight() As Byte = {&H1F, &HD}
+        Dim bCursorMoveMostRight() As Byte = {US, &HD}
         m_MainForm.txtStatus.Text = "Cursor Most Right (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveMostRight))
     End Sub
     Public Overridable Sub CursorMoveBottomRightEnd_B()
-        Dim bCursorMoveBottomRightEnd() As Byte = {&H1F, &H42}
+        Dim bCursorMoveBottomRightEnd() As Byte = {US, &H42}
         m_MainForm.txtStatus.Text = "Cursor Bottom Right End (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveBottomRightEnd))
     End Sub
 
     Public Overridable Sub CursorMoveSpecifiedPosition_B(ByVal row As Integer, ByVal col As Integer)
-        Dim bCursorMoveSpecifiedPosition() As Byte = {&H1F, &H24, 0, 0}
+        Dim bCursorMoveSpecifiedPosition() As Byte = {US, &H24, 0, 0}
         ' Column goes out before row. nudRow allows 1 to 2 and nudCol allows 1 to 20.
         bCursorMoveSpecifiedPosition(2) = Convert.ToByte(col)
         bCursorMoveSpecifiedPosition(3) = Convert.ToByte(row)
@@ -1067,7 +1066,7 @@ Public Class DSPModel
         m_MainForm.txtStatus.Text = "Clear Screen (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bclearScreen))
     End Sub
     Public Overridable Sub ClearCursorLine_B()
-        Dim bclearCusorLine() As Byte = {&H18}
+        Dim bclearCusorLine() As Byte = {CAN}
         m_MainForm.txtStatus.Text = "Clear Cursor Line (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bclearCusorLine))
     End Sub
 #End Region
@@ -1227,7 +1226,7 @@ Public Class DSPModel
                 ' A fill covers the 40 display cells: start 33 gives 72, and start 240 gives 279,
                 ' which is capped at 255. Str returns " 72" with a leading space, which Val
                 ' accepts when it reads the value back.
-                iValue = Val(start) + 40 - 1
+                iValue = Val(start) + m_iDSPMax - 1
                 If iValue > 255 Then
                     iValue = 255
                 End If
@@ -1238,7 +1237,7 @@ Public Class DSPModel
                 If start.Length <= 0 Then
                     start = "21"
                 End If
-                iValue = Val("&H" + start) + 40 - 1
+                iValue = Val("&H" + start) + m_iDSPMax - 1
                 If iValue > 255 Then
                     iValue = 255
                 End If

@@ -1,6 +1,7 @@
 Imports Microsoft.Win32.Registry
 Imports DSPClass
 Imports System.IO
+Imports DSP840_Utility.DSPModelNameSpace
 Public Class UpdateFirmware
     Protected m_frmEnterPassword As New frmPassword
     Protected m_frmDownLoadFirmware As New frmFirmwareUpdate
@@ -196,7 +197,7 @@ Public Class UpdateFirmware
         Dim itemsPos As Integer ' Message Number
         Dim strDSPAcknowlege As String = "" 'message 
         Dim RetBytes(0) As Byte
-        Dim FirmwareUpdateModeCmd() As Byte = {27, 76, 111, 97, 100}  '<Esc>Load
+        Dim FirmwareUpdateModeCmd() As Byte = {DSPModel.ESC, 76, 111, 97, 100}  '<Esc>Load
         Dim EraseFirmwareModeCmd() As Byte = {88, 65, &HD} ' XA<CR>
         Dim beginUploadCmd(3) As Byte
         Dim cmd(3) As Byte
@@ -255,7 +256,7 @@ Public Class UpdateFirmware
         ' m_ProtocolItems string exactly, or no case matches.
         Select Case m_frmDownLoadFirmware.cobUpdateFirmwareProtocol.Text
             Case m_ProtocolItems(0) ' Xmodem Checksum
-                itemsPos = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, 21)
+                itemsPos = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, DSPModel.NAK)
                 If itemsPos = 0 Then
                     StartSendFirmwareToDSP(New CalProtocol(AddressOf CalBCC))
                     Exit Sub
@@ -313,7 +314,7 @@ KeepOff:
             ' The delegate resizes CheckBytes by reference, so its length here is 1 for the
             ' checksum or 2 for the CRC, whatever size it had before.
             CalMethod.Invoke(DataBlock, CheckBytes)
-            Header(0) = 1
+            Header(0) = DSPModel.SOH
             ' Block numbers start at 1 and wrap: block 256 is sent as 0 with complement 255.
             Header(1) = CByte(blockNo Mod 256)
             Header(2) = CByte(255 - Header(1))
@@ -326,7 +327,7 @@ KeepOff:
             bufferPos = bufferPos + DataBlock.Length
             CheckBytes.CopyTo(SendBuffer, bufferPos)
             ' A return other than 0 ends the whole transfer; no block is resent here.
-            ret = m_sp.TransferCommandAndReply(SendBuffer, RetBytes, 0, 500, 6)
+            ret = m_sp.TransferCommandAndReply(SendBuffer, RetBytes, 0, 500, DSPModel.ACK)
             If ret <> 0 Then
                 MsgBox("Firmware Update FAILED!! [ Message: " & DSPERR.ErrorMessage(ret) & " ]", MsgBoxStyle.Exclamation, m_frmParent.Text)
                 br.Close()
@@ -339,7 +340,7 @@ KeepOff:
             For s = 0 To DataBlock.Length - 1
                 ' Refilling the block with 26 after every send pads the short last block. A final
                 ' read of 44 bytes leaves 84 bytes of 26 behind it.
-                DataBlock(s) = 26
+                DataBlock(s) = DSPModel.EOF_DSP
             Next
         Next
         br.Close()
@@ -364,7 +365,7 @@ KeepOff:
         Dim ret As Integer = -1
         Dim count As Integer = 0
         Dim tries As Integer = 0
-        EotCmd(0) = 4
+        EotCmd(0) = DSPModel.EOT
         Do
             ret = m_sp.TransferCommand(EotCmd)
             ret = m_sp.Receive(RetBytes, count, 5, 62)

@@ -153,19 +153,20 @@ Public Class RS232
         Try
 
             COMOpen()
-            ' A write that blocks longer than 100 ms throws and ends in the -2 result below.
+            ' A write that blocks longer than 100 ms throws and ends in the ERR_PORT_OPEN_FAILED result
+            ' below.
             Me.m_rs232.WriteTimeout = 100
             m_rs232.Write(bCmd, 0, bCmd.Length)
 
             isPortClose()
 
-            iResult = 0
+            iResult = DSPERR.SUCCESS
 
         Catch ex As Exception
 
             If m_rs232.IsOpen Then m_rs232.Close()
-            ' Any exception gives -2, whether opening or writing failed.
-            iResult = -2
+            ' Any exception gives ERR_PORT_OPEN_FAILED, whether opening or writing failed.
+            iResult = DSPERR.ERR_PORT_OPEN_FAILED
 
         End Try
 
@@ -194,7 +195,7 @@ Public Class RS232
         Catch ex As Exception
 
             If m_rs232.IsOpen Then m_rs232.Close()
-            iRedata = -2
+            iRedata = DSPERR.ERR_PORT_OPEN_FAILED
 
         End Try
 
