@@ -199,7 +199,6 @@ Public Class UpdateFirmware
         Dim RetBytes(0) As Byte
         Dim FirmwareUpdateModeCmd() As Byte = {DSPModel.ESC, 76, 111, 97, 100}  '<Esc>Load
         Dim EraseFirmwareModeCmd() As Byte = {88, 65, &HD} ' XA<CR>
-        Dim beginUploadCmd(3) As Byte
         Dim cmd(3) As Byte
         'TPX<CR><LF>
         Select Case m_frmDownLoadFirmware.cobFirmWareCode.Text
@@ -389,15 +388,11 @@ KeepOff:
         Dim topBit As Long
         Dim crc As Long = 0
         upper = UBound(bData)
-        Dim strTop As String, strCrc As String
+        Dim strCrc As String
         For i = 0 To upper
             crc = crc Xor (CLng(bData(i)) * 256)
             For bitNo = 0 To 7
-                ' topBit is either 0 or nonzero; only that test matters, not its value after the
-                ' hex round trip.
                 topBit = crc And 32768
-                strTop = Hex(topBit)
-                topBit = CLng(Val(Right(strTop, 4)))
                 strCrc = Hex(crc)
                 ' Keeping 6 hex digits stops crc from growing without bound before the shift. Only
                 ' the low 16 bits are used at the end.

@@ -175,11 +175,6 @@ Public Class RS232
     End Function
 
     Public Function TransferCommandAndReply(ByRef bCmd() As Byte, ByRef bReceive() As Byte, Optional ByRef offset As Integer = 0, Optional ByVal MaxRead As Integer = 5, Optional ByVal EndChar As Byte = &H0) As Integer
-        Dim iResult As Integer
-        Dim strLog As String = ""
-        Dim isReadComplete As Boolean
-        iResult = 3
-        Dim ReadCount As Integer = MaxRead
         Dim iRedata As Integer
 
         Try
