@@ -7,7 +7,7 @@ Namespace DSPModelNameSpace
 Public Class DSPModel
 #Region "Defined Constant"
     ''' <summary>
-    ''' This is the search key for SearchDataFormCmdData. It is Shared, so every DSPModel instance
+    ''' This is the search key for SearchDataFromCmdData. It is Shared, so every DSPModel instance
     ''' reads and writes the same value.
     ''' </summary>
     Public Shared m_sFindKey As String
@@ -51,7 +51,7 @@ Public Class DSPModel
     Protected m_SP As DSPClass.RS232
 
     Protected m_staParityItems() As COMMANDDATA
-    Protected m_staIntationalConde() As COMMANDDATA
+    Protected m_staInternationalCode() As COMMANDDATA
     Protected m_staBaudRate() As COMMANDDATA
     Protected m_staLayerItem() As COMMANDDATA
     Protected m_staModeItem() As COMMANDDATA
@@ -65,7 +65,7 @@ Public Class DSPModel
 
 #Region "Class Variables"
     Protected m_Password As String = "BRANOVIK"
-    Protected m_SrceenWorkArea As RECT
+    Protected m_ScreenWorkArea As RECT
     Protected m_Fontsize As Integer
 
     Private Declare Function SystemParametersInfo Lib "user32" Alias "SystemParametersInfoA" (ByVal uiAction As Int32, ByVal uiParam As Int32, ByRef pvParam As RECT, ByVal fWinIni As Int32) As Int32
@@ -123,7 +123,7 @@ Public Class DSPModel
         Dim dsaPeripheralDevice As String() = {"aux-device", "display", "both"}
         Dim dbaPeripheralDevice As Byte() = {1, 2, 3}
 
-        m_SrceenWorkArea = New RECT()
+        m_ScreenWorkArea = New RECT()
 
         m_MainForm = frmMain
         m_MainForm.Text = Title
@@ -134,7 +134,7 @@ Public Class DSPModel
         ' Each call pairs a list of names with a list of codes of the same length. The tables must
         ' exist before ini fills the combos from them.
         iniCmdDataStruct(m_staParityItems, dsaParity, dbaParity)
-        iniCmdDataStruct(m_staIntationalConde, dsaBRANOVIKNationCode, dbaBranovikNationCodeHex)
+        iniCmdDataStruct(m_staInternationalCode, dsaBRANOVIKNationCode, dbaBranovikNationCodeHex)
         iniCmdDataStruct(m_staBaudRate, dsaBaud, dbaBaud)
         iniCmdDataStruct(m_staLayerItem, dsaDisplayLayer, dbaDisplayLayer)
         iniCmdDataStruct(m_staModeItem, dsaDisplayMode, dbaDisplayMode)
@@ -159,7 +159,7 @@ Public Class DSPModel
         If m_baTabPageEnable(1) = True Then
             iniComboBox(m_MainForm.cobSelBaudRAte, m_staBaudRate)
             iniComboBox(m_MainForm.cobSelTransport, m_staParityItems)
-            iniComboBox(m_MainForm.cobSelNationCode, m_staIntationalConde)
+            iniComboBox(m_MainForm.cobSelNationCode, m_staInternationalCode)
 
             iniNumericUpDown(m_MainForm.nudSaveViewMsgToLayer, 1, 3)
             iniNumericUpDown(m_MainForm.nudCursorPostion, 1, m_iDSPMax)
@@ -191,7 +191,7 @@ Public Class DSPModel
         ' The main-tab baud combo starts on 19200 instead of its first entry, 38400, which
         ' iniComboBox selects.
         m_MainForm.cobSelBaudRAte.Text = "19200"
-        ' This must follow COMPortRefresh and the setting-combo fills, because checkItemExits
+        ' This must follow COMPortRefresh and the setting-combo fills, because checkItemExists
         ' looks the saved values up in those lists.
         ReadUserInfo()
         ' adjustSize runs after iniSendByAscii because its last step resizes the grid controls
@@ -200,17 +200,17 @@ Public Class DSPModel
     End Sub
 
     Protected Sub ReadUserInfo(Optional ByVal comport As String = "COM1", Optional ByVal BaudRate As String = "19200", Optional ByVal Parity As String = "N,8,1")
-        Dim sComPort As String = ""
+        Dim sSetting As String = ""
         ' Settings are read from the keys that RegistUserInfo writes. The defaults are used when a
         ' key is absent. This only sets the combo texts; nothing is sent to the port.
-        sComPort = GetSetting(My.Application.Info.Title, "Settings", "LocalCOMPort", comport)
-        checkItemExits(m_MainForm.cobComportSetting, sComPort)
+        sSetting = GetSetting(My.Application.Info.Title, "Settings", "LocalCOMPort", comport)
+        checkItemExists(m_MainForm.cobComportSetting, sSetting)
 
-        sComPort = GetSetting(My.Application.Info.Title, "Settings", "LocalBaudRate", BaudRate)
-        checkItemExits(m_MainForm.cobBaudRateSetting, sComPort)
+        sSetting = GetSetting(My.Application.Info.Title, "Settings", "LocalBaudRate", BaudRate)
+        checkItemExists(m_MainForm.cobBaudRateSetting, sSetting)
 
-        sComPort = GetSetting(My.Application.Info.Title, "Settings", "LocalParity", Parity)
-        checkItemExits(m_MainForm.cobTransportSetting, sComPort)
+        sSetting = GetSetting(My.Application.Info.Title, "Settings", "LocalParity", Parity)
+        checkItemExists(m_MainForm.cobTransportSetting, sSetting)
     End Sub
 
     Public Sub RegistUserInfo()
@@ -220,7 +220,7 @@ Public Class DSPModel
         SaveSetting(My.Application.Info.Title, "Settings", "LocalBaudRate", m_MainForm.cobBaudRateSetting.Text)
         SaveSetting(My.Application.Info.Title, "Settings", "LocalParity", m_MainForm.cobTransportSetting.Text)
     End Sub
-    Protected Sub checkItemExits(ByVal cob As ComboBox, ByVal sysValue As String)
+    Protected Sub checkItemExists(ByVal cob As ComboBox, ByVal sysValue As String)
         Dim isExists As Boolean
         With cob
             isExists = .Items.Contains(sysValue)
@@ -243,7 +243,7 @@ Public Class DSPModel
 
         Dim ctlWidth As Integer
         Dim ctlHeight As Integer
-        Dim fontsixe As Integer
+        Dim fontSize As Integer
         Dim sBtnCount(255) As String
         Dim i As Integer
         Dim j As Integer
@@ -258,9 +258,9 @@ Public Class DSPModel
         ctlHeight = Me.m_MainForm.MainFunctionTabPage.Height / 20
         ' Integer division rounds to the nearest value. A tab height under 35 rounds to 0, which a
         ' Font cannot take as a size.
-        fontsixe = Me.m_MainForm.MainFunctionTabPage.Height / 70
+        fontSize = Me.m_MainForm.MainFunctionTabPage.Height / 70
 
-        Dim dspFont As New Font("PMingLiU", fontsixe, FontStyle.Regular, GraphicsUnit.Point, 0)
+        Dim dspFont As New Font("PMingLiU", fontSize, FontStyle.Regular, GraphicsUnit.Point, 0)
 
         Select Case viewStatus
             Case "Decimal"
@@ -553,7 +553,7 @@ Public Class DSPModel
 #End Region
 
 #Region " General Function Usage "
-    Public Shared Function SearchDataFormCmdData(ByVal sdata As COMMANDDATA) As Boolean
+    Public Shared Function SearchDataFromCmdData(ByVal sdata As COMMANDDATA) As Boolean
 
         ' The match is exact and case-sensitive. If the combo text matches no CmdName, Array.Find
         ' returns the default COMMANDDATA instead of raising, and that default value goes into the
@@ -585,11 +585,11 @@ Public Class DSPModel
         ' m_sFindKey. The key must be set right before each Find. Every instance shares the same
         ' field.
         m_sFindKey = sBaudRate
-        sdata = Array.Find(m_staBaudRate, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staBaudRate, AddressOf SearchDataFromCmdData)
         ba(3) = sdata.CmdHex
 
         m_sFindKey = sParity
-        sdata = Array.Find(m_staParityItems, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staParityItems, AddressOf SearchDataFromCmdData)
         ba(4) = sdata.CmdHex
         ba(5) = ETB
 
@@ -621,7 +621,7 @@ Public Class DSPModel
         ba(2) = &H49
 
         m_sFindKey = National
-        sdata = Array.Find(m_staIntationalConde, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staInternationalCode, AddressOf SearchDataFromCmdData)
         ba(3) = sdata.CmdHex
         ba(4) = ETB
 
@@ -679,7 +679,7 @@ Public Class DSPModel
         End If
     End Sub
 
-    Public Overridable Sub ClearSpecificDisplayArea_A(ByVal iForm As Integer, ByVal iTo As Integer)
+    Public Overridable Sub ClearSpecificDisplayArea_A(ByVal iFrom As Integer, ByVal iTo As Integer)
         Dim ba(5) As Byte
         Dim bACK(0) As Byte
         Dim iReply As Integer
@@ -692,7 +692,7 @@ Public Class DSPModel
         ba(2) = &H43
         ' Both ends are offset by &H30 the same way as the cursor position. For example, from 1 to
         ' 20 sends 49 and 68.
-        ba(3) = iForm + &H30
+        ba(3) = iFrom + &H30
         ba(4) = iTo + &H30
         ba(5) = ETB
         iReply = m_SP.TransferCommandAndReply(ba, bACK, 0, 50, ACK)
@@ -717,13 +717,13 @@ Public Class DSPModel
         ba(2) = &H44
 
         m_sFindKey = sLayer
-        sdata = Array.Find(m_staLayerItem, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staLayerItem, AddressOf SearchDataFromCmdData)
         ' Layer and mode names map to codes 49 to 55 by position. For example, "Layer 1 + 2" sends
         ' 52.
         ba(3) = sdata.CmdHex
 
         m_sFindKey = sMode
-        sdata = Array.Find(m_staModeItem, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staModeItem, AddressOf SearchDataFromCmdData)
         ba(4) = sdata.CmdHex
         ba(5) = ETB
 
@@ -822,7 +822,7 @@ Public Class DSPModel
         ba(2) = &H4F
 
         m_sFindKey = MsgStatus
-        sdata = Array.Find(m_staRebootModeShowMsg, AddressOf SearchDataFormCmdData)
+        sdata = Array.Find(m_staRebootModeShowMsg, AddressOf SearchDataFromCmdData)
         ba(3) = sdata.CmdHex
 
         ba(4) = ETB
@@ -855,7 +855,7 @@ Public Class DSPModel
         ' and no reply check.
         ba(0) = ESC
         m_sFindKey = DeviceStatus
-        sOperationCmd = Array.Find(m_staBRANOVIKPeripheralDevice, AddressOf SearchDataFormCmdData)
+        sOperationCmd = Array.Find(m_staBRANOVIKPeripheralDevice, AddressOf SearchDataFromCmdData)
         ba(1) = sOperationCmd.CmdHex
         m_MainForm.txtStatus.Text = "Set BRANOVIK PeriPheral Device " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(ba))
     End Sub
@@ -904,7 +904,7 @@ Public Class DSPModel
         ' This sends ESC, &H3D, then 1 to 3 from the peripheral table.
         ba(1) = &H3D
         m_sFindKey = PeripheralDevice
-        sOperationCmd = Array.Find(m_staEPSONPeripheralDevice, AddressOf SearchDataFormCmdData)
+        sOperationCmd = Array.Find(m_staEPSONPeripheralDevice, AddressOf SearchDataFromCmdData)
         ba(2) = sOperationCmd.CmdHex
         m_MainForm.txtStatus.Text = "Set EPSON PeriPheral Device (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(ba))
     End Sub
@@ -922,7 +922,7 @@ Public Class DSPModel
         ba(0) = ESC
         ba(1) = &H52
         m_sFindKey = international
-        sOperationCmd = Array.Find(m_staOperationNational, AddressOf SearchDataFormCmdData)
+        sOperationCmd = Array.Find(m_staOperationNational, AddressOf SearchDataFromCmdData)
         ba(2) = sOperationCmd.CmdHex
         m_MainForm.txtStatus.Text = "Set  International Character Set (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(ba))
 
@@ -942,7 +942,7 @@ Public Class DSPModel
         ba(0) = US
 
         m_sFindKey = dispMode
-        sOperationCmd = Array.Find(m_staOperationMode, AddressOf SearchDataFormCmdData)
+        sOperationCmd = Array.Find(m_staOperationMode, AddressOf SearchDataFromCmdData)
         ba(1) = sOperationCmd.CmdHex
         m_MainForm.txtStatus.Text = "Set Operation Display Mode (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(ba))
     End Sub
@@ -1052,13 +1052,13 @@ Public Class DSPModel
         m_MainForm.txtStatus.Text = "Cursor Move Down (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveDown))
     End Sub
 
-    Public Overridable Sub CurosrMoveHome_B()
-        Dim bCurosrMoveHome() As Byte = {&HB}
-        m_MainForm.txtStatus.Text = "Cursor Move Home (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCurosrMoveHome))
+    Public Overridable Sub CursorMoveHome_B()
+        Dim bCursorMoveHome() As Byte = {&HB}
+        m_MainForm.txtStatus.Text = "Cursor Move Home (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveHome))
     End Sub
-    Public Overridable Sub CurosrMoveMostLeft_B()
-        Dim bCurosrMoveMostLeft() As Byte = {&HD}
-        m_MainForm.txtStatus.Text = "Cursor Most Left (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCurosrMoveMostLeft))
+    Public Overridable Sub CursorMoveMostLeft_B()
+        Dim bCursorMoveMostLeft() As Byte = {&HD}
+        m_MainForm.txtStatus.Text = "Cursor Most Left (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bCursorMoveMostLeft))
     End Sub
 
     Public Overridable Sub ClearScreen_B()
@@ -1066,8 +1066,8 @@ Public Class DSPModel
         m_MainForm.txtStatus.Text = "Clear Screen (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bclearScreen))
     End Sub
     Public Overridable Sub ClearCursorLine_B()
-        Dim bclearCusorLine() As Byte = {CAN}
-        m_MainForm.txtStatus.Text = "Clear Cursor Line (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bclearCusorLine))
+        Dim bClearCursorLine() As Byte = {CAN}
+        m_MainForm.txtStatus.Text = "Clear Cursor Line (B) " & DSPClass.DSPERR.ErrorMessage(m_SP.TransferCommand(bClearCursorLine))
     End Sub
 #End Region
 
@@ -1283,7 +1283,7 @@ Public Class DSPModel
         Dim nRet As Int32
         ' SPI_GETWORKAREA fills the RECT with the desktop area not covered by the taskbar. If the
         ' call fails, the form keeps its designer size.
-        nRet = SystemParametersInfo(SPI_GETWORKAREA, uiParam, m_SrceenWorkArea, 0)
+        nRet = SystemParametersInfo(SPI_GETWORKAREA, uiParam, m_ScreenWorkArea, 0)
         If nRet <= 0 Then
             Exit Sub
         End If
@@ -1291,29 +1291,29 @@ Public Class DSPModel
         ' With both sides of the work area at 1000 or more, the form keeps its designer size.
         ' Returning here also skips adjustSendByAscii, so the ASCII grid keeps the layout that
         ' iniSendByAscii gave it.
-        If m_SrceenWorkArea.Right >= 1000 And m_SrceenWorkArea.Bottom >= 1000 Then
+        If m_ScreenWorkArea.Right >= 1000 And m_ScreenWorkArea.Bottom >= 1000 Then
             Exit Sub
-        ElseIf m_SrceenWorkArea.Right >= 1000 And m_SrceenWorkArea.Bottom < 1000 Then
+        ElseIf m_ScreenWorkArea.Right >= 1000 And m_ScreenWorkArea.Bottom < 1000 Then
             ' For example, a 1366 × 728 work area gives a height of 655 and a width of 705. The
             ' width falls back to the height if 705 would not fit.
-            maxH = m_SrceenWorkArea.Bottom * 0.9
+            maxH = m_ScreenWorkArea.Bottom * 0.9
             maxW = maxH + 50
-            If maxW > m_SrceenWorkArea.Right Then
+            If maxW > m_ScreenWorkArea.Right Then
                 maxW = maxH
             End If
 
-        ElseIf m_SrceenWorkArea.Right < 1000 And m_SrceenWorkArea.Bottom >= 1000 Then
+        ElseIf m_ScreenWorkArea.Right < 1000 And m_ScreenWorkArea.Bottom >= 1000 Then
 
             ' For example, a 800 × 1040 work area gives a width of 720 and a height of 770.
-            maxW = m_SrceenWorkArea.Right * 0.9
+            maxW = m_ScreenWorkArea.Right * 0.9
             maxH = maxW + 50
-            If maxH > m_SrceenWorkArea.Bottom Then
+            If maxH > m_ScreenWorkArea.Bottom Then
                 maxH = maxW
             End If
 
         Else
             ' For example, a 800 × 600 work area gives a 570 × 570 form.
-            maxH = m_SrceenWorkArea.Bottom * 0.95
+            maxH = m_ScreenWorkArea.Bottom * 0.95
             maxW = maxH
         End If
         'for Form
@@ -1995,7 +1995,7 @@ Public Class DSPModel
 
         Dim ctlWidth As Integer
         Dim ctlHeight As Integer
-        Dim fontsixe As Single
+        Dim fontSize As Single
         Dim iBlackline As Integer = 3
         Dim i As Integer
         Dim buttomLeft As Integer
@@ -2018,9 +2018,9 @@ Public Class DSPModel
         ctlWidth = Me.m_MainForm.MainFunctionTabPage.Width / 8
         ctlHeight = Me.m_MainForm.MainFunctionTabPage.Height / 22
         ' The grid uses 70% of the form font, so 11 gives 7.7 points.
-        fontsixe = m_Fontsize * 0.7
+        fontSize = m_Fontsize * 0.7
 
-        Dim dspFont As New Font("PMingLiU", fontsixe, FontStyle.Regular, GraphicsUnit.Point, 0)
+        Dim dspFont As New Font("PMingLiU", fontSize, FontStyle.Regular, GraphicsUnit.Point, 0)
 
         buttomLeft = 10
         buttomTop = 10

@@ -33,7 +33,7 @@ Public Class UpdateFirmware
             m_frmDownLoadFirmware.StartPosition = FormStartPosition.CenterScreen
             AddHandler m_frmDownLoadFirmware.FormClosed, AddressOf frm_FormClosed
             AddHandler m_frmDownLoadFirmware.Shown, AddressOf frm_Shown
-            AddHandler m_frmDownLoadFirmware.FormClosing, AddressOf frm_closeing
+            AddHandler m_frmDownLoadFirmware.FormClosing, AddressOf frm_Closing
             m_frmEnterPassword.StartPosition = FormStartPosition.CenterScreen
             m_frmEnterPassword.AcceptButton = m_frmEnterPassword.btnInPasswordOK
             m_frmEnterPassword.btnInPasswordOK.Text = "OK"
@@ -52,16 +52,16 @@ Public Class UpdateFirmware
 
     Protected Sub EnterPasswordButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim strMsg As String = "Invalid Password!"
-        Dim btnInPasswordOK As Button = CType(sender, Button)
+        Dim btn As Button = CType(sender, Button)
 
         ' Both buttons share this handler and are told apart by Text, so the captions set in the
         ' constructor must match these Case strings.
-        Select Case btnInPasswordOK.Text
+        Select Case btn.Text
             Case "OK"
                 ' The entry is upper-cased before comparing, so a stored password with lowercase
                 ' letters can never match.
                 If ((String.Compare(m_Password, UCase$(m_frmEnterPassword.txtPassword.Text)) = 0)) Then
-                    m_frmEnterPassword.Close() : StartUpdataFirmware()
+                    m_frmEnterPassword.Close() : StartUpdateFirmware()
                 Else
                     MsgBox(strMsg, MsgBoxStyle.Exclamation, m_frmParent.Text)
                 End If
@@ -70,7 +70,7 @@ Public Class UpdateFirmware
         End Select
     End Sub
 
-    Protected Sub StartUpdataFirmware()
+    Protected Sub StartUpdateFirmware()
         iniComboBox(m_frmDownLoadFirmware.cobUpdateFirmwareProtocol, m_ProtocolItems)
         iniComboBox(m_frmDownLoadFirmware.cobFirmWareCode, m_CodeItems)
 
@@ -92,7 +92,7 @@ Public Class UpdateFirmware
     Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
         m_frmParent.Enabled = True
     End Sub
-    Private Sub frm_closeing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frm_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
     End Sub
     ''' <summary>
     ''' Both forms use this and frm_FormClosed, so the parent stays disabled while either form is
@@ -194,7 +194,7 @@ Public Class UpdateFirmware
     End Function
 
     Public Sub SetFirmwareUpdateMode()
-        Dim itemsPos As Integer ' Message Number
+        Dim ret As Integer
         Dim strDSPAcknowlege As String = "" 'message 
         Dim RetBytes(0) As Byte
         Dim FirmwareUpdateModeCmd() As Byte = {DSPModel.ESC, 76, 111, 97, 100}  '<Esc>Load
@@ -221,27 +221,27 @@ Public Class UpdateFirmware
         'and then send command
 
         strDSPAcknowlege = "FirmWareCode, Unknown Reply!!"
-        itemsPos = m_sp.TransferCommandAndReply(FirmwareUpdateModeCmd, RetBytes, 0, 50, 62)
+        ret = m_sp.TransferCommandAndReply(FirmwareUpdateModeCmd, RetBytes, 0, 50, 62)
 
         ' If <Esc>Load gets no good reply within 50 ms, a single 'x' is tried with a 300 ms
         ' timeout.
-        If itemsPos <> 0 Then
-            itemsPos = m_sp.TransferCommandAndReply(New Byte() {120}, RetBytes, 0, 300, 62)
+        If ret <> 0 Then
+            ret = m_sp.TransferCommandAndReply(New Byte() {120}, RetBytes, 0, 300, 62)
         End If
 
-        If itemsPos <> 0 Then
+        If ret <> 0 Then
 
 
             MsgBox(strDSPAcknowlege & " Load", MsgBoxStyle.Exclamation, m_frmParent.Text)
             ' When neither gives a good reply, "R<CR>" is sent and the update stops.
-            itemsPos = m_sp.TransferCommand(New Byte() {82, 13})
+            ret = m_sp.TransferCommand(New Byte() {82, 13})
             GoTo KeepOff
         End If
         ' RetBytes is cleared so a reply byte from the previous step is not read again.
         System.Array.Clear(RetBytes, 0, RetBytes.Length)
-        itemsPos = m_sp.TransferCommandAndReply(EraseFirmwareModeCmd, RetBytes, 0, 300, 62)
+        ret = m_sp.TransferCommandAndReply(EraseFirmwareModeCmd, RetBytes, 0, 300, 62)
 
-        If (itemsPos <> 0) Then
+        If (ret <> 0) Then
 
             MsgBox(strDSPAcknowlege & " Erase", MsgBoxStyle.Exclamation, m_frmParent.Text)
             GoTo KeepOff
@@ -255,14 +255,14 @@ Public Class UpdateFirmware
         ' m_ProtocolItems string exactly, or no case matches.
         Select Case m_frmDownLoadFirmware.cobUpdateFirmwareProtocol.Text
             Case m_ProtocolItems(0) ' Xmodem Checksum
-                itemsPos = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, DSPModel.NAK)
-                If itemsPos = 0 Then
+                ret = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, DSPModel.NAK)
+                If ret = 0 Then
                     StartSendFirmwareToDSP(New CalProtocol(AddressOf CalBCC))
                     Exit Sub
                 End If
             Case m_ProtocolItems(1) ' XModem - CRC
-                itemsPos = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, 67)
-                If itemsPos = 0 Then
+                ret = m_sp.TransferCommandAndReply(cmd, RetBytes, Nothing, 300, 67)
+                If ret = 0 Then
                     StartSendFirmwareToDSP(New CalProtocol(AddressOf CalCRC))
                     Exit Sub
                 End If

@@ -161,11 +161,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnSetCursorHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorHome.Click
-        Display.CurosrMoveHome_B()
+        Display.CursorMoveHome_B()
     End Sub
 
     Private Sub btnSetCursorScreenLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorScreenLeft.Click
-        Display.CurosrMoveMostLeft_B()
+        Display.CursorMoveMostLeft_B()
     End Sub
 
     Private Sub btnSetCursorScreenButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetCursorScreenButton.Click
