@@ -18,7 +18,7 @@ Public Class RS232
     ''' Receive and CheckKeepRead call each other. Clearing this stops the inner Receive from
     ''' probing again, so the recursion goes only one level deep.
     ''' </summary>
-    Private m_ChecKing As Boolean = True
+    Private m_Checking As Boolean = True
     '建立建構子
     Public Sub New()
 
@@ -282,8 +282,8 @@ Public Class RS232
                         iResult = DSPERR.ERR_RECEIVE_FAIL
                     End If
 
-                    If m_ChecKing Then
-                        Me.m_ChecKing = False
+                    If m_Checking Then
+                        Me.m_Checking = False
                         ' This appends any trailing bytes after offset and decides whether the
                         ' port stays open.
                         CheckKeepRead(bReceive, offset)
@@ -343,7 +343,7 @@ Public Class RS232
     ''' </summary>
     Private Sub CheckKeepRead(ByRef bReceive() As Byte, ByRef offset As Integer)
         Dim startoffset As Integer = 0
-        m_ChecKing = False
+        m_Checking = False
         startoffset = offset
 
 
@@ -355,7 +355,7 @@ Public Class RS232
             m_KeepRead = True
         End If
 
-        m_ChecKing = True
+        m_Checking = True
 
     End Sub
 
