@@ -184,7 +184,7 @@ namespace RENRAVEL.CDPFirmwareController
 		/// <summary>
 		/// 실행중인 확장 명령어 객체
 		/// </summary>
-		private ExtendedCDPCommandType m_enmCurrnetExtendedCDPCommandType = ExtendedCDPCommandType.Empty;
+		private ExtendedCDPCommandType m_enmCurrentExtendedCDPCommandType = ExtendedCDPCommandType.Empty;
 		
 		/// <summary>
 		/// 펌웨어정보 스트링빌더객체(TextReader를 통해서 변환된 String값이 원소)
@@ -229,7 +229,7 @@ namespace RENRAVEL.CDPFirmwareController
 		{
 			// The command is recorded so that DataReceived knows to collect an 8-character version
 			// reply.
-			m_enmCurrnetExtendedCDPCommandType = _enmExtendedCommandType;
+			m_enmCurrentExtendedCDPCommandType = _enmExtendedCommandType;
 			m_strVersionData = string.Empty;
 			
 			switch (_enmExtendedCommandType)
@@ -315,7 +315,7 @@ namespace RENRAVEL.CDPFirmwareController
 						m_cExtendedCommandProcessingCompleted(this, new CDPFirmwareControllerEventArgs(m_cSerialPort, ExtendedCDPCommandType.FirmwareDownload, new FirmwareUpdatingData(ex.Message, 0, 0, false)));
 				}
 			}
-			else if (m_enmCurrnetExtendedCDPCommandType == ExtendedCDPCommandType.VersionCheck)
+			else if (m_enmCurrentExtendedCDPCommandType == ExtendedCDPCommandType.VersionCheck)
 			{
 				// The version reply is 8 characters, counting the first one read above. It may come
 				// over several events, so the part read so far is kept in m_strVersionData.
@@ -348,18 +348,18 @@ namespace RENRAVEL.CDPFirmwareController
 			// $ 문자 보내서 응답값 받는다.
 			CommandFirmware(byteData);
 
-			string strResonseData = string.Empty;
+			string strResponseData = string.Empty;
 			// The device answers '$' with 7 bytes. Only the last two are checked, and they must be
 			// "(?" or the upload stops with an exception.
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
-			strResonseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
+			strResponseData += (char)m_cSerialPort.BaseStream.ReadByte();
 			
-			if (strResonseData.Substring(5, 2) != "(?")
+			if (strResponseData.Substring(5, 2) != "(?")
 				throw new System.Exception("Response Error");
 			
 			int intLoopCnt = 0;
